@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Entry module. Command-line arguments pick the dialog or checker action.
 ''' </summary>
-Module EvteTor
+Module EvteTorMain
 
     Private Const ARGUMENT_I As String = "i"
     Private Const ARGUMENT_QUESTION_MARK As String = "?"
