@@ -179,7 +179,9 @@ Public Class Common
             regKey = regKey.CreateSubKey(REG_KEY_LANRIDOR)
             regKey = regKey.CreateSubKey(REG_KEY_CAPER)
 
-            regKey.DeleteValue(EVTETOR_TEMP_FILE)
+            regKey.DeleteValue(EVTETOR_TEMP_FILE, False)
+            ' Closed so that the values the checker writes next are read afresh under Mono.
+            regKey.Close()
 
         Catch ex As Exception
 
@@ -366,7 +368,8 @@ Public Class Common
 
         Dim proc As New ProcessStartInfo("EvteTor.exe", argument)
 
-        BinDir = Replace(BinDir, "file:\", "")
+        ' Windows gives "file:\C:\dir" and Mono "file:/dir"; both leave the plain folder.
+        BinDir = Replace(Replace(BinDir, "file:\", ""), "file:", "")
         ' With shell execute, the working directory is where the relative "EvteTor.exe" is
         ' looked up, so the checker must sit beside this assembly.
         proc.WorkingDirectory = BinDir

@@ -15,6 +15,9 @@ Friend NotInheritable Class ProgramRun
     Private _failure As Exception
 
     Public Sub New(ParamArray arguments As String())
+        ' Started from its output folder, where Mono finds the checker EvteTor.exe.
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        ReadAfresh()
         _thread = New Thread(Sub()
                                  Try
                                      EvteTorMain.Main(arguments)
@@ -40,6 +43,11 @@ Friend NotInheritable Class ProgramRun
     Public Function Read(Of TResult)(ByVal dialog As Control, ByVal reader As Func(Of TResult)) As TResult
         Return DirectCast(dialog.Invoke(reader), TResult)
     End Function
+
+    ''' <summary>Changes something on the window's own thread.</summary>
+    Public Sub Change(ByVal dialog As Control, ByVal change As Action)
+        dialog.Invoke(change)
+    End Sub
 
     ''' <summary>Clicks without waiting, since the click may open a modal message box.</summary>
     Public Sub Click(ByVal dialog As Control, ByVal button As Button)

@@ -12,4 +12,18 @@ Public Class RegisterTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub KeyRefusedByTheCheckerIsStoredAndReported()
+        Using run As New ProgramRun("l")
+            Dim register = run.WaitForDialog(Of Register)()
+            run.Change(register, Sub() register.txtSerialNumber.Text = "1234-5678")
+            run.Click(register, register.btnContinue)
+
+            Assert.StartsWith("The key you entered is not valid.", run.CloseMessage())
+            Assert.Equal("1234-5678", Stored("SerialNumber"))
+            Assert.Equal("TELLANOR8", Stored("Username"))
+            Assert.Same(register, run.WaitForDialog(Of Register)())
+        End Using
+    End Sub
+
 End Class
