@@ -47,6 +47,10 @@ Module EvteTorMain
                     Common.CallEvteTorCPP(ARGUMENT_W)
                     DisplayDialog(New About())
                     Exit For
+                Case ARGUMENT_I
+                    Common.CallEvteTorCPP(ARGUMENT_W)
+                    ShowLicenseManager()
+                    Exit For
                 Case ARGUMENT_L
                     DisplayDialog(New Register())
                     Exit For

@@ -26,6 +26,7 @@ Public Class Expired
     End Sub
 
     Private Sub btnActivateLicense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActivateLicense.Click
+        Common.ShowDialog(New Register(), Me)
     End Sub
 
 
@@ -36,7 +37,7 @@ Public Class Expired
     ' title of its own on its parent window.
     Public Overrides ReadOnly Property Title() As String
         Get
-            Return DIALOG_TITLE
+            Return String.Format(DIALOG_TITLE, Common.GetProgramName())
         End Get
     End Property
 

@@ -13,6 +13,7 @@ Public Class Full
         Me.lblEnterSerial.Text = String.Format(Me.lblEnterSerial.Text, programName)
         ' For example, "Buy {0}" with program name X becomes "Buy X".
         Me.btnBuy.Text = String.Format(Me.btnBuy.Text, programName)
+        Me.txtLicenseExpiration.Text = Passport.GetLicenseExpirationDate().ToShortDateString()
     End Sub
 
     Private Sub btnEnterSerial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnterSerial.Click
@@ -37,7 +38,7 @@ Public Class Full
     ' title of its own on its parent window.
     Public Overrides ReadOnly Property Title() As String
         Get
-            Return DIALOG_TITLE
+            Return String.Format(DIALOG_TITLE, Common.GetProgramName())
         End Get
     End Property
 

@@ -45,6 +45,6 @@ Public Class Trial
     End Sub
 
     Private Sub btnActivateLicense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActivateLicense.Click
-
+        ShowDialog(New Register, Me)
     End Sub
 End Class

@@ -13,6 +13,16 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
+    Public Sub BackOnTheFirstScreenEndsTheProgram()
+        Using run As New ProgramRun("l")
+            Dim register = run.WaitForDialog(Of Register)()
+            run.Click(register, register.btnBack)
+
+            Assert.True(run.Ended())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub KeyRefusedByTheCheckerIsStoredAndReported()
         Using run As New ProgramRun("l")
             Dim register = run.WaitForDialog(Of Register)()
