@@ -1,7 +1,7 @@
 Public Class AboutTests
 
     <Fact>
-    Public Sub TrialShowsVersionDaysLeftAndThisYear()
+    Public Sub TrialShowsVersionDaysLeftAndThisYearAndActivateOpensRegister()
         Given("TRIAL=1", "DAYSLEFT=12", "VERSIONNUMBER=5.2")
 
         Using run As New ProgramRun("aboutevsm")
@@ -12,6 +12,11 @@ Public Class AboutTests
             Dim trial = run.Read(about, Function() about.gbLicenseInfo.Controls.OfType(Of LicenseInformationTrial)().Single())
             Assert.Equal("Number of days left: 12", run.Read(about, Function() trial.lblDaysLeft.Text))
             Assert.False(run.Read(about, Function() about.btnLicenseManager.Visible))
+
+            Dim host = run.Read(about, Function() about.ParentForm)
+            run.Click(about, about.btnActivateLicense)
+            Dim register = run.WaitForDialog(Of Register)()
+            Assert.Same(host, run.Read(register, Function() register.ParentForm))
         End Using
     End Sub
 
@@ -30,6 +35,9 @@ Public Class AboutTests
             Dim expiry = If(managerShown, "N/A", Today.AddDays(12).ToString("d"))
             Assert.Equal(expiry, run.Read(about, Function() licence.txtLicenseExpiration.Text))
             Assert.Equal(managerShown, run.Read(about, Function() about.btnLicenseManager.Visible))
+
+            run.Click(about, about.btnClose)
+            Assert.True(run.Ended())
         End Using
     End Sub
 

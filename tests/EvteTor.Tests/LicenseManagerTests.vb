@@ -44,6 +44,10 @@ Public Class LicenseManagerTests
             run.Click(expired, expired.btnActivateLicense)
             Dim register = run.WaitForDialog(Of Register)()
             Assert.Same(host, run.Read(register, Function() register.ParentForm))
+
+            run.Click(register, register.btnBack)
+            run.Click(expired, run.WaitForDialog(Of Expired)().btnExit)
+            Assert.True(run.Ended())
         End Using
     End Sub
 
@@ -65,6 +69,9 @@ Public Class LicenseManagerTests
             Dim register = run.WaitForDialog(Of Register)()
             run.Click(register, register.btnBack)
             Assert.Same(trial, run.WaitForDialog(Of Trial)())
+
+            run.Click(trial, trial.btnContinueTrial)
+            Assert.True(run.Ended())
         End Using
     End Sub
 

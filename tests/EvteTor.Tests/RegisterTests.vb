@@ -36,4 +36,19 @@ Public Class RegisterTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EvKeyInAnyCaseGoesToTheActivationPageNotTheChecker()
+        Store("SerialNumber", "OLD-KEY")
+
+        Using run As New ProgramRun("l")
+            Dim register = run.WaitForDialog(Of Register)()
+            run.Change(register, Sub() register.txtSerialNumber.Text = "ev-1234")
+            run.Click(register, register.btnContinue)
+
+            ' This Mono cannot open the page, so the failure shows instead of the program exiting.
+            Assert.DoesNotContain("not valid", run.CloseMessage())
+            Assert.Equal("OLD-KEY", Stored("SerialNumber"))
+        End Using
+    End Sub
+
 End Class
