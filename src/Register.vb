@@ -14,8 +14,13 @@ Public Class Register
     End Property
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        Dim psi As ProcessStartInfo = New ProcessStartInfo(HELP_URL)
-        Process.Start(psi)
+        Try
+            Dim psi As ProcessStartInfo = New ProcessStartInfo(HELP_URL)
+            Process.Start(psi)
+        Catch ex As Exception
+            ' A page that cannot be opened shows its message and leaves this dialog open.
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     Private Sub btnContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnContinue.Click

@@ -13,6 +13,18 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
+    Public Sub HelpThatCannotOpenThePageShowsWhyAndTheScreenStays()
+        Using run As New ProgramRun("l")
+            Dim register = run.WaitForDialog(Of Register)()
+            run.Click(register, register.btnHelp)
+
+            ' This Mono cannot open the page, so the failure shows instead of ending the program.
+            Assert.NotEmpty(run.CloseMessage())
+            Assert.Same(register, run.WaitForDialog(Of Register)())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BackOnTheFirstScreenEndsTheProgram()
         Using run As New ProgramRun("l")
             Dim register = run.WaitForDialog(Of Register)()
