@@ -3,7 +3,7 @@ Public Class Full
 
     Private Const DIALOG_TITLE As String = "{0} License Manager"
 
-    Private Sub Expired_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Full_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim programName As String = Common.GetProgramName()
         Dim appVersion As String = Passport.GetEnvironmentalVariable(My.Resources.EnvironmentalVariables.VersionNumber)
         ' Formats the designer text in place, so this runs once per instance. The {0} in lblBuy

@@ -1,7 +1,7 @@
 Public Class LicenseInformationTrial
 
 #Region " Form Load "
-    Private Sub LicenseInformationNonTrial_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub LicenseInformationTrial_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Get license information.
         Dim strDaysLeft As String
