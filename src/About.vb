@@ -15,7 +15,7 @@ Public Class About
 
     ' UI Text Constants
     Private Const LABEL_APPVERSION_TEXT As String = "{0} (TM) version {1}"
-    Private Const ENTER_SERRIAL_NO_TEXT As String = "Enter Serial No."
+    Private Const ENTER_SERIAL_NO_TEXT As String = "Enter Serial No."
 
     ' Formatting Constants
     Private Const PATH_TO_ICON As String = "{0}"
@@ -81,7 +81,7 @@ Public Class About
                 userControlLicense = licNonTrial
                 ' Non-trial state replaces the formatted License Manager caption set above, so
                 ' this must run after that format.
-                btnLicenseManager.Text = ENTER_SERRIAL_NO_TEXT
+                btnLicenseManager.Text = ENTER_SERIAL_NO_TEXT
             End If
 
 
