@@ -10,7 +10,7 @@ Public Class About
     Private Const DIALOG_TITLE As String = "About tellaNor"
 
     ' Configuration Constants
-    Private Const ABOUT_URL_KEY As String = "http://www.tellanor.example"
+    Private Const ABOUT_URL As String = "http://www.tellanor.example"
     Private Const ABOUT_ICON_KEY As String = "AboutIcon"
 
     ' UI Text Constants
@@ -122,9 +122,8 @@ Public Class About
 
         Try
             ' Open URL 
-            Dim strWebsite As String = ABOUT_URL_KEY
-            If Not String.IsNullOrEmpty(strWebsite) Then
-                Dim startInfo As New ProcessStartInfo(strWebsite)
+            If Not String.IsNullOrEmpty(ABOUT_URL) Then
+                Dim startInfo As New ProcessStartInfo(ABOUT_URL)
                 ' ProcessStartInfo uses the shell by default on .NET Framework, so a URL opens in
                 ' the default browser.
                 Process.Start(startInfo)

@@ -6,7 +6,7 @@ Public Class Fingerprint
 #Region "Fields"
 
     Private Const DIALOG_TITLE As String = "Hardware Identification Number"
-    Private Const BUY_URL_KEY = "http://www.vendor.example/buy"
+    Private Const BUY_URL = "http://www.vendor.example/buy"
     ''' <summary>
     ''' Defaults to True, so a panel created without setting IsAlone hides Back and Continue.
     ''' </summary>
@@ -86,9 +86,8 @@ Public Class Fingerprint
     Private Sub btnContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnContinue.Click
         Try
             ' run URL
-            Dim url As String = BUY_URL_KEY
-            If Not String.IsNullOrEmpty(url) Then
-                Dim info As New ProcessStartInfo(url)
+            If Not String.IsNullOrEmpty(BUY_URL) Then
+                Dim info As New ProcessStartInfo(BUY_URL)
                 ' Opens the page through the shell's default handler, and any failure is swallowed
                 ' without a message.
                 System.Diagnostics.Process.Start(info)
