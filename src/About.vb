@@ -72,13 +72,11 @@ Public Class About
 
             ' Determine whether the product is trial and insert appropriate text.
             If Common.IsTrial Then
-                Dim licTrial As New LicenseInformationTrial()
-                userControlLicense = licTrial
+                userControlLicense = New LicenseInformationTrial()
             Else
                 ' This is where the non-registered
                 ' And expired Licensing Info goes.
-                Dim licNonTrial As New LicenseInformationNonTrial()
-                userControlLicense = licNonTrial
+                userControlLicense = New LicenseInformationNonTrial()
                 ' Non-trial state replaces the formatted License Manager caption set above, so
                 ' this must run after that format.
                 btnLicenseManager.Text = ENTER_SERIAL_NO_TEXT

@@ -17,12 +17,8 @@ Public Class LicenseInformationNonTrial
 
         Try
             ' Get and set license information.
-            Dim strHardwareID As String
-            Dim strSerialNumber As String
-            strSerialNumber = Common.GetSerialNumber()
-            txtSerialNumber.Text = strSerialNumber
-            strHardwareID = Common.GetHWID()
-            txtHardwareID.Text = strHardwareID
+            txtSerialNumber.Text = Common.GetSerialNumber()
+            txtHardwareID.Text = Common.GetHWID()
 
             ' Determine appropriate label for license expiration. (N/A vs. date).
             If Common.GetDaysLeft() = "0" Then
